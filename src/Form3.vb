@@ -57,9 +57,9 @@ Public Class Form3
                 ' DeletePermanently skips the Recycle Bin, so the file cannot be restored.
                 ' OnlyErrorDialogs shows no progress UI and shows only the shell's error dialog
                 ' when the delete fails.
-                My.Computer.FileSystem.DeleteFile("c:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                My.Computer.FileSystem.DeleteFile("C:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             ElseIf Dir("C:\autorun.inf", FileAttribute.Hidden) <> ("") Then
-                My.Computer.FileSystem.DeleteFile("c:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                My.Computer.FileSystem.DeleteFile("C:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
 
