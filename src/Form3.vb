@@ -51,14 +51,15 @@ Public Class Form3
         ' media. Letters run from C to Z, and A and B are never checked.
         If DExists("c") = 2 Then
             ' Dir with System also returns files that carry no attributes, and the ElseIf repeats
-            ' the lookup with Hidden. The file is deleted at most once per drive. Each letter
-            ' below repeats this same block, so any change must be made to all of them.
+            ' the lookup with Hidden and System, as Dir skips a file that carries an attribute it
+            ' wasn't given. The file is deleted at most once per drive. Each letter below repeats
+            ' this same block, so any change must be made to all of them.
             If Dir("C:\autorun.inf", FileAttribute.System) <> ("") Then
                 ' DeletePermanently skips the Recycle Bin, so the file cannot be restored.
                 ' OnlyErrorDialogs shows no progress UI and shows only the shell's error dialog
                 ' when the delete fails.
                 My.Computer.FileSystem.DeleteFile("C:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("C:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("C:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("C:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -66,7 +67,7 @@ Public Class Form3
         If DExists("d") = 2 Then
             If Dir("D:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("D:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("D:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("D:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("D:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -75,7 +76,7 @@ Public Class Form3
         If DExists("e") = 2 Then
             If Dir("E:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("E:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("E:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("E:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("E:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -84,7 +85,7 @@ Public Class Form3
         If DExists("f") = 2 Then
             If Dir("F:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("F:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("F:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("F:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("F:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -92,14 +93,14 @@ Public Class Form3
         If DExists("g") = 2 Then
             If Dir("G:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("G:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("G:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("G:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("G:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
         If DExists("h") = 2 Then
             If Dir("H:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("H:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("H:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("H:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("H:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -107,7 +108,7 @@ Public Class Form3
         If DExists("i") = 2 Then
             If Dir("I:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("I:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("I:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("I:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("I:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -116,7 +117,7 @@ Public Class Form3
         If DExists("j") = 2 Then
             If Dir("J:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("J:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("J:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("J:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("J:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -125,7 +126,7 @@ Public Class Form3
         If DExists("k") = 2 Then
             If Dir("K:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("K:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("K:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("K:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("K:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -134,7 +135,7 @@ Public Class Form3
         If DExists("l") = 2 Then
             If Dir("L:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("L:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("L:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("L:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("L:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -143,7 +144,7 @@ Public Class Form3
         If DExists("m") = 2 Then
             If Dir("M:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("M:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("M:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("M:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("M:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -151,7 +152,7 @@ Public Class Form3
         If DExists("n") = 2 Then
             If Dir("N:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("N:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("N:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("N:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("N:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -159,7 +160,7 @@ Public Class Form3
         If DExists("o") = 2 Then
             If Dir("O:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("O:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("O:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("O:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("O:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -167,7 +168,7 @@ Public Class Form3
         If DExists("p") = 2 Then
             If Dir("P:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("P:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("P:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("P:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("P:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -175,7 +176,7 @@ Public Class Form3
         If DExists("q") = 2 Then
             If Dir("Q:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Q:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("Q:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("Q:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Q:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -183,7 +184,7 @@ Public Class Form3
         If DExists("r") = 2 Then
             If Dir("R:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("R:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("R:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("R:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("R:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -191,7 +192,7 @@ Public Class Form3
         If DExists("s") = 2 Then
             If Dir("S:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("S:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("S:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("S:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("S:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -199,7 +200,7 @@ Public Class Form3
         If DExists("t") = 2 Then
             If Dir("T:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("T:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("T:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("T:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("T:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -207,7 +208,7 @@ Public Class Form3
         If DExists("u") = 2 Then
             If Dir("U:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("U:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("U:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("U:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("U:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -215,7 +216,7 @@ Public Class Form3
         If DExists("v") = 2 Then
             If Dir("V:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("V:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("V:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("V:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("V:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -223,7 +224,7 @@ Public Class Form3
         If DExists("w") = 2 Then
             If Dir("W:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("W:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("W:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("W:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("W:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -231,7 +232,7 @@ Public Class Form3
         If DExists("x") = 2 Then
             If Dir("X:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("X:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("X:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("X:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("X:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -239,7 +240,7 @@ Public Class Form3
         If DExists("y") = 2 Then
             If Dir("Y:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Y:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("Y:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("Y:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Y:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -247,7 +248,7 @@ Public Class Form3
         If DExists("z") = 2 Then
             If Dir("Z:\autorun.inf", FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Z:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-            ElseIf Dir("Z:\autorun.inf", FileAttribute.Hidden) <> ("") Then
+            ElseIf Dir("Z:\autorun.inf", FileAttribute.Hidden Or FileAttribute.System) <> ("") Then
                 My.Computer.FileSystem.DeleteFile("Z:\autorun.inf", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             End If
         End If
@@ -256,54 +257,54 @@ Public Class Form3
         ' "@=""Drive""" writes @="Drive", and "@=""""" writes @="", an empty default value. The
         ' first line is the header regedit needs before it will merge the file. The hex(2) lines
         ' are byte data, so change them only as bytes.
-        System.IO.File.WriteAllText("C:\hart.reg", "Windows Registry Editor Version 5.00" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive]" & vbCr & _
-            "@=""Drive""" & vbCr & _
-            """EditFlags""=hex:d2,01,00,00" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\DefaultIcon]" & vbCr & _
-            "@=hex(2):25,00,53,00,79,00,73,00,74,00,65,00,6d,00,52,00,6f,00,6f,00,74,00,25,\" & _
-            "00,5c,00,53,00,79,00,73,00,74,00,65,00,6d,00,33,00,32,00,5c,00,73,00,68,00,\" & _
-            "65,00,6c,00,6c,00,33,00,32,00,2e,00,64,00,6c,00,6c,00,2c,00,38,00,00,00" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell]" & vbCr & _
-            "@=""none""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell\find]" & vbCr & _
-            """SuppressionPolicy""=dword:00000080" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell\find\command]" & vbCr & _
-            "@=hex(2):25,00,53,00,79,00,73,00,74,00,65,00,6d,00,52,00,6f,00,6f,00,74,00,25,\" & _
-            "00,5c,00,45,00,78,00,70,00,6c,00,6f,00,72,00,65,00,72,00,2e,00,65,00,78,00,\" & _
-            "65,00,00,00" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec]" & vbCr & _
-            "@=""[FindFolder(\""%l\"",%I)]""" & vbCr & _
-            """NoActivateHandler""=""""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec\application]" & vbCr & _
-            "@=""Folders""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec\topic]" & vbCr & _
-            "@=""AppProperties""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\Offline Files]" & vbCr & _
-            "@=""{750fdf0e-2a26-11d1-a3ea-080036587f03}""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\Sharing]" & vbCr & _
-            "@=""{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{59099400-57FF-11CE-BD94-0020AF85B590}]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{cc86590a-b60a-48e6-996b-41d25ed39a1e}]" & vbCr & _
-            "@=""Portable Media Devices Menu""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCr & _
-            "@=""""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\FolderExtensions]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\FolderExtensions\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCr & _
-            "@=""""" & vbCr & _
-            """DriveMask""=dword:00000020" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\Sharing]" & vbCr & _
-            "@=""{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{1F2E5C40-9550-11CE-99D2-00AA006E086C}]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{7988B573-EC89-11cf-9C00-00AA00A14F56}]" & vbCr & _
-            "@=""""" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{ECCDF543-45CC-11CE-B9BF-0080C87CDBA6}]" & vbCr & _
-            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCr & _
+        System.IO.File.WriteAllText("C:\hart.reg", "Windows Registry Editor Version 5.00" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive]" & vbCrLf & _
+            "@=""Drive""" & vbCrLf & _
+            """EditFlags""=hex:d2,01,00,00" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\DefaultIcon]" & vbCrLf & _
+            "@=hex(2):25,00,53,00,79,00,73,00,74,00,65,00,6d,00,52,00,6f,00,6f,00,74,00,25,\" & vbCrLf & _
+            "00,5c,00,53,00,79,00,73,00,74,00,65,00,6d,00,33,00,32,00,5c,00,73,00,68,00,\" & vbCrLf & _
+            "65,00,6c,00,6c,00,33,00,32,00,2e,00,64,00,6c,00,6c,00,2c,00,38,00,00,00" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell]" & vbCrLf & _
+            "@=""none""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell\find]" & vbCrLf & _
+            """SuppressionPolicy""=dword:00000080" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell\find\command]" & vbCrLf & _
+            "@=hex(2):25,00,53,00,79,00,73,00,74,00,65,00,6d,00,52,00,6f,00,6f,00,74,00,25,\" & vbCrLf & _
+            "00,5c,00,45,00,78,00,70,00,6c,00,6f,00,72,00,65,00,72,00,2e,00,65,00,78,00,\" & vbCrLf & _
+            "65,00,00,00" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec]" & vbCrLf & _
+            "@=""[FindFolder(\""%l\"",%I)]""" & vbCrLf & _
+            """NoActivateHandler""=""""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec\application]" & vbCrLf & _
+            "@=""Folders""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shell\find\ddeexec\topic]" & vbCrLf & _
+            "@=""AppProperties""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\Offline Files]" & vbCrLf & _
+            "@=""{750fdf0e-2a26-11d1-a3ea-080036587f03}""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\Sharing]" & vbCrLf & _
+            "@=""{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{59099400-57FF-11CE-BD94-0020AF85B590}]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{cc86590a-b60a-48e6-996b-41d25ed39a1e}]" & vbCrLf & _
+            "@=""Portable Media Devices Menu""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCrLf & _
+            "@=""""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\ContextMenuHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\FolderExtensions]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\FolderExtensions\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCrLf & _
+            "@=""""" & vbCrLf & _
+            """DriveMask""=dword:00000020" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\Sharing]" & vbCrLf & _
+            "@=""{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{1F2E5C40-9550-11CE-99D2-00AA006E086C}]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{7988B573-EC89-11cf-9C00-00AA00A14F56}]" & vbCrLf & _
+            "@=""""" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{ECCDF543-45CC-11CE-B9BF-0080C87CDBA6}]" & vbCrLf & _
+            "[HKEY_CLASSES_ROOT\Drive\shellex\PropertySheetHandlers\{fbeb8a05-beee-4442-804e-409d6c4515e9}]" & vbCrLf & _
             "@=""""")
         Dim psi As New ProcessStartInfo
         ' With shell execute, the .reg file opens through its file association rather than being

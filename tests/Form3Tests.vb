@@ -41,9 +41,11 @@ Public Class Form3Tests
         Assert.False(File.Exists(Drive("C:", "autorun.inf")))
         Assert.False(File.Exists(Drive("E:", "autorun.inf")))
         Assert.Equal("no media", File.ReadAllText(Drive("D:")))
-        Dim reg As String = File.ReadAllText(Drive("C:", "hart.reg"))
-        Assert.StartsWith("Windows Registry Editor Version 5.00" & vbCr, reg)
-        Assert.Contains("[HKEY_CLASSES_ROOT\Drive\shell]", reg)
+        ' Lines end in CR LF, and a backslash at a line's end carries a value on to the next.
+        Dim lines() As String = File.ReadAllText(Drive("C:", "hart.reg")).Replace("\" & vbCrLf, "").Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal("Windows Registry Editor Version 5.00", lines(0))
+        Assert.Contains("[HKEY_CLASSES_ROOT\Drive\shell]", lines)
+        Assert.All(lines.Where(Function(l) l.StartsWith("@=hex(2):")), Sub(l) Assert.Matches("^@=hex\(2\):([0-9a-f]{2},)*[0-9a-f]{2}$", l))
     End Sub
 
     <Fact>
