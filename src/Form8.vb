@@ -174,9 +174,9 @@ Public Class Form8
         ' This is the same HKLM write as in Button2_Click, and it happens before the task manager
         ' and context-menu values are touched. If it throws, those later steps never run.
         Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Advanced\Folder\Hidden", "Type", "Group", RegistryValueKind.String)
-        Dim regkey3c As RegistryKey
-        regkey3c = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\System", False)
-        If regkey3c Is Nothing OrElse regkey3c.GetValue("DisableTaskMgr") Is Nothing Then
+        Dim regkey12 As RegistryKey
+        regkey12 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\System", False)
+        If regkey12 Is Nothing OrElse regkey12.GetValue("DisableTaskMgr") Is Nothing Then
         Else
             Dim regkey9 As RegistryKey
             regkey9 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\System", True)
@@ -190,17 +190,17 @@ Public Class Form8
             regkey11 = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\System", True)
             regkey11.DeleteValue("DisableTaskMgr")
         End If
-        Dim regkey3b As RegistryKey
-        Dim regkey4a As RegistryKey
-        regkey3b = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", False)
-        If regkey3b Is Nothing OrElse regkey3b.GetValue("NoViewContextMenu") Is Nothing Then
+        Dim regkey13 As RegistryKey
+        Dim regkey14 As RegistryKey
+        regkey13 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", False)
+        If regkey13 Is Nothing OrElse regkey13.GetValue("NoViewContextMenu") Is Nothing Then
         Else
             Dim regkey2 As RegistryKey
             regkey2 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", True)
             regkey2.DeleteValue("NoViewContextMenu")
         End If
-        regkey4a = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", False)
-        If regkey4a Is Nothing OrElse regkey4a.GetValue("NoViewContextMenu") Is Nothing Then
+        regkey14 = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", False)
+        If regkey14 Is Nothing OrElse regkey14.GetValue("NoViewContextMenu") Is Nothing Then
         Else
             Dim regkey9 As RegistryKey
             regkey9 = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer", True)
