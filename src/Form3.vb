@@ -22,22 +22,22 @@ Public Class Form3
 
     ''' <summary>
     ''' Returns a boxed Integer: 0 when the drive letter doesn't exist, 1 when it exists but isn't
-    ''' ready, and 2 when it is ready. OrigFile is a bare drive letter, such as "c". Callers compare
+    ''' ready, and 2 when it is ready. DriveLetter is bare, such as "c". Callers compare
     ''' the result with = 2 through late binding.
     ''' </summary>
-    Function DExists(ByVal OrigFile As String) As Object
-        Dim HD As Object, DName As Object
+    Function DExists(ByVal DriveLetter As String) As Object
+        Dim Fso As Object, Drive As Object
         Dim lStatus As Object
         ' Scripting.FileSystemObject is created through late-bound COM on every call, so each
         ' click creates 24 of them. The lowercase member calls resolve only at run time, which
         ' needs Option Strict Off.
-        HD = CreateObject("Scripting.FileSystemObject")
-        If HD.driveexists(OrigFile) = True Then
-            DName = HD.getdrive(OrigFile)
+        Fso = CreateObject("Scripting.FileSystemObject")
+        If Fso.driveexists(DriveLetter) = True Then
+            Drive = Fso.getdrive(DriveLetter)
             ' 1 is set before the readiness test, so a drive that exists but isn't ready reports 1
             ' and never 0.
             lStatus = 1
-            If DName.isready = True Then
+            If Drive.isready = True Then
                 lStatus = 2
             End If
         Else
